@@ -1,0 +1,48 @@
+namespace Telerik.ComboboxExamplesCS.Overview
+{
+	using System;
+	using System.Web;
+	using System.Web.UI.WebControls;
+	using System.Web.UI.HtmlControls;
+	using Telerik.QuickStart;
+	using Telerik;
+	using Telerik.WebControls;
+
+	/// <summary>
+	/// No server handlers; both buttons post back with behaviour set up in the markup.
+	/// </summary>
+	public class DefaultCS: XhtmlPage
+	{
+		protected System.Web.UI.WebControls.Button Button1;
+		protected System.Web.UI.WebControls.Button Button2;
+		protected Telerik.WebControls.RadComboBox RadComboBox1;
+		
+		private void Page_Load(object sender, System.EventArgs e)
+		{
+
+		}
+
+		#region Web Form Designer generated code
+		/// <summary>
+		/// Attaches handlers before the base class raises its own init and load events.
+		/// </summary>
+		override protected void OnInit(System.EventArgs e)
+		{
+			//
+			// CODEGEN: This call is required by the ASP.NET Web Form Designer.
+			//
+			InitializeComponent();
+			base.OnInit(e);
+		}
+		
+		/// <summary>
+		///		Required method for Designer support - do not modify
+		///		the contents of this method with the code editor.
+		/// </summary>
+		private void InitializeComponent()
+		{
+			this.Load += new System.EventHandler(this.Page_Load);
+		}
+		#endregion
+	}
+}

@@ -1,0 +1,41 @@
+Namespace MultiColumnCombo
+
+	Partial Public Class DefaultVB
+
+		''' <summary>
+		''' Button1 control.
+		''' </summary>
+		''' <remarks>
+		''' Auto-generated field.
+		''' To modify move field declaration from designer file to code-behind file.
+		''' </remarks>
+		Protected WithEvents Button1 As Global.System.Web.UI.WebControls.Button
+
+		''' <summary>
+		''' RadComboBox1 control.
+		''' </summary>
+		''' <remarks>
+		''' Auto-generated field.
+		''' To modify move field declaration from designer file to code-behind file.
+		''' </remarks>
+		Protected WithEvents RadComboBox1 As Global.Telerik.WebControls.RadComboBox
+
+		''' <summary>
+		''' Label1 control.
+		''' </summary>
+		''' <remarks>
+		''' Auto-generated field.
+		''' To modify move field declaration from designer file to code-behind file.
+		''' </remarks>
+		Protected Label1 As Global.System.Web.UI.WebControls.Label
+
+		''' <summary>
+		''' Lable1 control.
+		''' </summary>
+		''' <remarks>
+		''' Auto-generated field.
+		''' To modify move field declaration from designer file to code-behind file.
+		''' </remarks>
+		Protected Lable1 As Global.System.Web.UI.WebControls.Label
+	End Class
+End Namespace
