@@ -387,7 +387,6 @@ namespace Telerik.WebControls
 		protected override void OnPreRender(EventArgs e)
 		{
 			base.OnPreRender(e);
-			Page.RegisterRequiresPostBack(this);
 			if (ItemsRequested != null) requestScript = Page.ClientScript.GetPostBackEventReference(this, ItemsRequestPrefix + "0");
 		}
 

@@ -1,0 +1,10 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="Telerik.ComboboxExamplesVB.XmlStringBinding.DefaultVB" %>
+<!DOCTYPE html>
+<html>
+<head runat="server"><title>Binding to an XML string</title></head>
+<body>
+	<form id="Form1" runat="server">
+		<radcb:RadComboBox ID="RadComboBox1" runat="server" />
+	</form>
+</body>
+</html>

@@ -1,0 +1,12 @@
+Public Class CustomAttributesTests
+	<Fact>
+	Public Sub Button1ShowsTheChosenItemsPicture()
+		Dim page As Browser = Browser.Open("CustomAttributes/DefaultVB.aspx").Post("Button1", "x")
+		Assert.Equal("<span id=""Label1""></span>", page.Element("Label1"))
+		Assert.Contains("<img id=""Image1"" />", page.Html)
+		page.Choose("RadComboBox1", 1)
+		Assert.Contains("You selected picture: Tree view", page.Element("Label1"))
+		Assert.Contains("<img src=""Img/tree.gif"" id=""Image1"" />", page.Html)
+		Browser.Open("CustomAttributes/Img/tree.gif")
+	End Sub
+End Class
