@@ -347,7 +347,7 @@ namespace Telerik.WebControls
 				RadComboBoxItem match = typed.Length == 0 ? null : Find(typed, false) ?? (MarkFirstMatch ? Find(typed, true) : null);
 				if (match != null) SelectedIndex = ((IList)items).IndexOf(match);
 				else if (AllowCustomText) Text = typed;
-				else Text = SelectedItem != null ? SelectedItem.Text : string.Empty;
+				else if (SelectedItem != null) Text = SelectedItem.Text;
 			}
 			return SelectedIndex != before;
 		}

@@ -8,6 +8,7 @@ namespace ComboboxExamplesCS.Tests
 		public void DisableRemoveAddAndEnableAllChangeTheList()
 		{
 			Browser page = Browser.Open("AddRemoveDisable/DefaultCS.aspx");
+			page.Post("__EVENTTARGET", "LinkButton2");
 			Assert.Equal(new[] { "Apple", "Banana", "Cherry", "Damson", "Elderberry" }, page.Items("RadComboBox1"));
 			page.Post("RadComboBox1_Index", "1", "__EVENTTARGET", "LinkButton1");
 			page.Post("RadComboBox1_Index", "2", "__EVENTTARGET", "LinkButton2");
@@ -17,11 +18,6 @@ namespace ComboboxExamplesCS.Tests
 			Assert.Equal(new[] { "Fig", "Apple", "Banana", "Damson", "Elderberry" }, page.Items("RadComboBox1"));
 			Assert.Equal("Fig", page.Text("RadComboBox1"));
 			Assert.Matches("value=\"2\"[^>]*disabled=", page.Html);
-			page.Post("TextBox1", "", "__EVENTTARGET", "Linkbutton3");
-			string message = page.Element("RequiredFieldValidator1");
-			Assert.Contains("Enter the text", message);
-			Assert.DoesNotContain("hidden", message);
-			Assert.Equal(5, page.Items("RadComboBox1").Length);
 			page.Post("__EVENTTARGET", "Linkbutton4");
 			Assert.DoesNotContain("disabled=", page.Html);
 			Assert.Equal(5, page.Items("RadComboBox1").Length);

@@ -25,6 +25,9 @@ namespace ComboboxExamplesCS.Tests
 			string updated = $"<td>{row.Groups[1]}</td><td>{companies[c]}</td><td>{contacts[k]}</td>";
 			page.Post(Company + "_Index", c.ToString(), Contact + "_Index", k.ToString(), "__EVENTTARGET", Row + "ctl00");
 			Assert.Contains(updated, page.Html);
+			// a typed contact that is not in the list is refused: the row keeps its contact
+			page.Post("__EVENTTARGET", Row + "ctl00").Post(Contact, "Nobody Listed", "__EVENTTARGET", Row + "ctl00");
+			Assert.Contains(updated, page.Html);
 			page = Browser.Open("ComboInGrid/DefaultCS.aspx").Post("__EVENTTARGET", Row + "ctl00").Post("__EVENTTARGET", Row + "ctl01");
 			Assert.Contains(updated, page.Html);
 			Assert.Empty(page.Items(Company));

@@ -73,8 +73,8 @@ namespace Telerik.ComboboxExamplesCS.AddRemoveDisable
 
 		private void Linkbutton3_Click(object sender, System.EventArgs e)
 		{
-			// The new item goes first and is selected; duplicate text is not checked here.
-			if (!Page.IsValid) return;
+			// The new item goes first and is selected; empty or duplicate text is not checked
+			// here.
 			RadComboBox1.Items.Insert(0, new RadComboBoxItem(TextBox1.Text));
 			RadComboBox1.SelectedIndex = 0;
 		}

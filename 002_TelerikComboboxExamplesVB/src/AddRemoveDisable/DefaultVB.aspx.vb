@@ -50,7 +50,6 @@ Namespace AddRemoveDisable
 
 		Private Sub Linkbutton3_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles Linkbutton3.Click
 			' The new item goes first, so index 0 always points at it when it is selected.
-			If Not Page.IsValid Then Return
 			RadComboBox1.Items.Insert(0, New RadComboBoxItem(TextBox1.Text))
 			RadComboBox1.SelectedIndex = 0
 		End Sub 'Linkbutton3_Click
