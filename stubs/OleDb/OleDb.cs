@@ -8,11 +8,6 @@ namespace System.Data.OleDb
 	using System.Data.Common;
 	using Mono.Data.Sqlite;
 
-	public enum OleDbType
-	{
-		VarWChar
-	}
-
 	public class OleDbConnection
 	{
 		internal SqliteConnection Connection;
@@ -59,11 +54,6 @@ namespace System.Data.OleDb
 		{
 			Items.Add(parameter);
 			return parameter;
-		}
-
-		public OleDbParameter Add(string name, OleDbType type)
-		{
-			return Add(new OleDbParameter(name, null));
 		}
 
 		public OleDbParameter AddWithValue(string name, object value)
