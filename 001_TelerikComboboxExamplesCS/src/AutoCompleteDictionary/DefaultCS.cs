@@ -25,7 +25,7 @@ namespace Telerik.ComboboxExamplesCS.AutoCompleteDictionary
 			// requests.
 			string file = Server.MapPath("~/Combobox/Data/en-US.tdf");
 			
-			if(Cache["dictionaryWords"] == null)
+			if(Cache["autoCompleteDictionaryWords"] == null)
 			{
 				dictionaryWords = new DataTable("words");
 				DataColumn column = dictionaryWords.Columns.Add("word");
@@ -41,10 +41,10 @@ namespace Telerik.ComboboxExamplesCS.AutoCompleteDictionary
 					word = reader.ReadLine();
 				}
 				reader.Close();
-				Cache["dictionaryWords"] = dictionaryWords;
+				Cache["autoCompleteDictionaryWords"] = dictionaryWords;
 			}
 			// Always read back from the cache so every request uses the same shared table.
-			dictionaryWords = (DataTable)Cache["dictionaryWords"];
+			dictionaryWords = (DataTable)Cache["autoCompleteDictionaryWords"];
 		}
 		
 		private void RadComboBox1_ItemsRequested(object o, RadComboBoxItemsRequestedEventArgs e)
@@ -53,9 +53,9 @@ namespace Telerik.ComboboxExamplesCS.AutoCompleteDictionary
 			RadComboBox1.Items.Clear();			
 			string filter = e.Text;
 			try{
-				// Single quotes are doubled for the Select expression syntax; * is its prefix
-				// wildcard.
-				DataRow[] rows = dictionaryWords.Select("word LIKE '" + (filter ?? string.Empty).Replace("'", "''") + "*'");
+				// Single quotes are doubled for the Select expression syntax and typed wildcards
+				// and brackets are bracketed to match literally; the last * is its prefix wildcard.
+				DataRow[] rows = dictionaryWords.Select("word LIKE '" + System.Text.RegularExpressions.Regex.Replace((filter ?? string.Empty).Replace("'", "''"), @"[\[\]*%]", "[$0]") + "*'");
 				
 				// Pages by 20: with 5 items already shown and 12 matches, items 5 to 11 are added
 				// and the message reads 1-12 of 12.

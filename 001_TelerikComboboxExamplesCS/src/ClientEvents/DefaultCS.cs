@@ -44,9 +44,9 @@ namespace Telerik.ComboboxExamplesCS.ClientEvents
 			LoadData();
 			RadComboBox1.Items.Clear();			
 			string filter = e.Text;
-			// Doubled quotes keep the filter literal inside the Select expression; * matches any
-			// ending.
-			DataRow[] rows = dictionaryWords.Select("word LIKE '" + (filter ?? string.Empty).Replace("'", "''") + "*'");
+			// Doubled quotes and bracketed wildcards ([*], [%], [[], []]) keep the filter literal
+			// inside the Select expression; the last * matches any ending.
+			DataRow[] rows = dictionaryWords.Select("word LIKE '" + System.Text.RegularExpressions.Regex.Replace((filter ?? string.Empty).Replace("'", "''"), @"[\[\]*%]", "[$0]") + "*'");
 			
 			int itemsPerRequest = 20;				
 			int itemOffset = e.NumberOfItems;

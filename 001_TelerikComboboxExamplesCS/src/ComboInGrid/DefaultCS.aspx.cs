@@ -48,7 +48,9 @@ namespace Telerik.ComboboxExamplesCS.ComboInGrid
 		private void BindGrid()
 		{
 			DataGrid1.DataSource = GetCachedCustomers();
-			DataGrid1.DataBind();
+			// The shared table is locked while it is read, as an update in another request
+			// locks it while it writes.
+			lock (DataGrid1.DataSource) DataGrid1.DataBind();
 		}
 
         private void Page_Load(object sender, System.EventArgs e)
@@ -91,9 +93,12 @@ namespace Telerik.ComboboxExamplesCS.ComboInGrid
 		public void UpdateDataBaseEntry(string id, string companyName, string contactName) 
 		{
 			DataTable dtTable = GetCachedCustomers(); 
-			DataRow[] rowToModify = dtTable.Select( String.Format("CustomerID='{0}'", id)) ;
-			rowToModify[0]["CompanyName"] = companyName; 
-			rowToModify[0]["ContactName"] = contactName; 
+			lock (dtTable)
+			{
+				DataRow[] rowToModify = dtTable.Select( String.Format("CustomerID='{0}'", id)) ;
+				rowToModify[0]["CompanyName"] = companyName; 
+				rowToModify[0]["ContactName"] = contactName; 
+			}
 			Cache["Customers"] = dtTable; 
 			
 			BindGrid();

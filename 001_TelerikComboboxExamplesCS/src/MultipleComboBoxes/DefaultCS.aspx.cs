@@ -79,8 +79,8 @@ namespace Telerik.ComboboxExamplesCS.MultipleComboBoxes
 			OleDbDataAdapter oDBC = new OleDbDataAdapter("SELECT * FROM Countries WHERE ContinentID=?", oConn);
 			oDBC.SelectCommand.Parameters.AddWithValue("@ContinentID", continentID);
 			DataTable dtTable = new DataTable();
-			oDBC.Fill(dtTable);
-			oConn.Close();
+			try { oDBC.Fill(dtTable); }
+			finally { oConn.Close(); }
 						
 			RadComboBox2.DataTextField = "Name";
 			RadComboBox2.DataValueField = "ID";
@@ -101,8 +101,8 @@ namespace Telerik.ComboboxExamplesCS.MultipleComboBoxes
 			OleDbDataAdapter oDBC = new OleDbDataAdapter("SELECT * FROM Cities WHERE CountryID=?", oConn);
 			oDBC.SelectCommand.Parameters.AddWithValue("@CountryID", countryID);
 			DataTable dtTable = new DataTable();
-			oDBC.Fill(dtTable);
-			oConn.Close();
+			try { oDBC.Fill(dtTable); }
+			finally { oConn.Close(); }
 						
 			RadComboBox3.DataTextField = "Name";
 			RadComboBox3.DataValueField = "ID";

@@ -17,6 +17,7 @@ namespace Telerik.ComboboxExamplesCS.SqlBinding
 			OleDbDataAdapter oda = new OleDbDataAdapter("SELECT * FROM Links", Connection);
 			DataSet ds = new DataSet();			
 			oda.Fill(ds);
+			Connection.Close();
 
 			// No value field is set and no DataMember is given, so the first table of the set is
 			// bound.

@@ -87,8 +87,8 @@ namespace Telerik.ComboboxExamplesCS.WhatsNew
 			if (filter != string.Empty)
 				adapter.SelectCommand.Parameters.Add(new OleDbParameter("CompanyName", filter + "%"));
 			DataTable data = new DataTable();
-			adapter.Fill(data);
-			database.Close();
+			try { adapter.Fill(data); }
+			finally { database.Close(); }
 			RadComboBox3.DataSource = data;
 			RadComboBox3.DataBind();
 		}

@@ -9,13 +9,13 @@ Namespace AutoCompleteDictionary
 
 		''' <summary>
 		''' Same loading as the ClientEvents page but without trimming, so spaces around a word are
-		''' kept. Both pages use the cache key "dictionaryWords", and whichever page fills it first
-		''' decides whether the cached words are trimmed.
+		''' kept. The words are cached under their own key, "autoCompleteDictionaryWords", so the
+		''' ClientEvents page's trimmed words are not served here.
 		''' </summary>
 		Private Sub LoadData()
 			Dim dictionaryFilePath As String = Server.MapPath("~/Combobox/Data/en-US.tdf")
 			' Only load the data if it is not present in the cache
-			If Cache("dictionaryWords") Is Nothing Then
+			If Cache("autoCompleteDictionaryWords") Is Nothing Then
 				Dim dataTable As New DataTable("words")
 				Dim wordColumn As DataColumn = dataTable.Columns.Add("word")
 				Dim temp As [String] = [String].Empty
@@ -29,9 +29,9 @@ Namespace AutoCompleteDictionary
 					temp = objReader.ReadLine()
 				Loop
 				objReader.Close()
-				Cache("dictionaryWords") = dataTable
+				Cache("autoCompleteDictionaryWords") = dataTable
 			End If
-			dictionaryWords = CType(Cache("dictionaryWords"), DataTable)
+			dictionaryWords = CType(Cache("autoCompleteDictionaryWords"), DataTable)
 		End Sub 'LoadData 
 
 		Private Sub RadComboBox1_ItemsRequested(ByVal o As [Object], ByVal e As Telerik.WebControls.RadComboBoxItemsRequestedEventArgs) Handles RadComboBox1.ItemsRequested
@@ -41,7 +41,8 @@ Namespace AutoCompleteDictionary
 			Dim text As String = e.Text
 			' Any failure in the filter or the paging is reported to the client as "No matches".
 			Try
-				Dim words As DataRow() = dictionaryWords.[Select]("word LIKE '" + Replace(text, "'", "''") + "*'")
+				' Typed wildcards and brackets are bracketed so that they match literally.
+				Dim words As DataRow() = dictionaryWords.[Select]("word LIKE '" + Replace(System.Text.RegularExpressions.Regex.Replace(text, "[\[\]*%]", "[$0]"), "'", "''") + "*'")
 
 				Dim itemsPerRequest As Integer = 20
 				Dim itemOffset As Integer = e.NumberOfItems

@@ -43,9 +43,10 @@ Namespace ClientEvents
             ' The list is cleared so the response holds only this batch.
             RadComboBox1.Items.Clear()
             Dim text As String = e.Text
-            ' Single quotes are doubled so typed text cannot end the filter's string literal, and
-            ' the trailing "*" makes it a prefix match. For example, "o'b" becomes 'o''b*'.
-            Dim words As DataRow() = dictionaryWords.[Select]("word LIKE '" + Replace(text, "'", "''") + "*'")
+            ' Single quotes are doubled so typed text cannot end the filter's string literal, typed
+            ' wildcards and brackets are bracketed to match literally, and the trailing "*" makes
+            ' it a prefix match. For example, "o'b*" becomes 'o''b[*]*'.
+            Dim words As DataRow() = dictionaryWords.[Select]("word LIKE '" + Replace(System.Text.RegularExpressions.Regex.Replace(text, "[\[\]*%]", "[$0]"), "'", "''") + "*'")
 
             ' e.NumberOfItems is how many items the client already has. With 20 loaded and 45
             ' matches, rows 20 to 39 are sent. The end is capped at the match count, so the loop

@@ -39,7 +39,11 @@ Namespace ComboInGrid
 
 		Private Sub BindGrid()
 			DataGrid1.DataSource = GetCachedCustomers()
-			DataGrid1.DataBind()
+			' The shared table is locked while it is read, as an update in another request locks
+			' it while it writes.
+			SyncLock DataGrid1.DataSource
+				DataGrid1.DataBind()
+			End SyncLock
 		End Sub
 
 		Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -90,9 +94,11 @@ Namespace ComboInGrid
 
 			' id must match an existing CustomerID, because rows(0) assumes the filter found at
 			' least one row.
-			Dim rows() As DataRow = customers.Select(String.Format("CustomerID='{0}'", id))
-			rows(0)("CompanyName") = companyName
-			rows(0)("ContactName") = contactName
+			SyncLock customers
+				Dim rows() As DataRow = customers.Select(String.Format("CustomerID='{0}'", id))
+				rows(0)("CompanyName") = companyName
+				rows(0)("ContactName") = contactName
+			End SyncLock
 
 			' Save edits to the cached copy
 			Cache("Customers") = customers
