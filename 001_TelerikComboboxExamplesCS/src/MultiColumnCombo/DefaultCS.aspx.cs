@@ -27,7 +27,7 @@ namespace Telerik.ComboboxExamplesCS.MultiColumnCombo
 		/// An empty filter lists every customer. Otherwise the filter is a prefix: "Al" is sent as
 		/// "Al%".
 		/// </summary>
-		private void LoadSupervisors(string filter)
+		private void LoadCustomers(string filter)
 		{   
             String sDataSource = Server.MapPath("~/Combobox/Data/NWind.mdb"); 
             
@@ -56,7 +56,7 @@ namespace Telerik.ComboboxExamplesCS.MultiColumnCombo
 		{
 			// Callbacks are skipped because ItemsRequested loads the filtered rows itself.
 			if (!(Page.IsPostBack) && !(RadComboBox1.IsCallBack))
-				 LoadSupervisors(string.Empty);
+				 LoadCustomers(string.Empty);
 		}
 
 		/// <summary>
@@ -96,7 +96,7 @@ namespace Telerik.ComboboxExamplesCS.MultiColumnCombo
 		
 		private void RadComboBox1_ItemsRequested(object o, RadComboBoxItemsRequestedEventArgs e)
 		{
-			LoadSupervisors(e.Text);
+			LoadCustomers(e.Text);
 		}
 
 		private void Button1_Click(object sender, EventArgs e) 

@@ -15,23 +15,22 @@ Namespace AutoCompleteClientSide
 
 		Private Sub PopulateCombo()
 			Dim path As String = Me.Server.MapPath("~/Combobox/Data/NWind.mdb")
-			Dim comm As OleDb.OleDbConnection = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & path)
-			comm.Open()
+			Dim connection As OleDb.OleDbConnection = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & path)
+			connection.Open()
 			Dim da As OleDb.OleDbDataAdapter
 			Dim dt As DataTable
 			' Sorted by contact name, so the addresses come out in first-name order.
 			Dim cmd As String = "SELECT * FROM Customers ORDER BY ContactName"
-			da = New OleDb.OleDbDataAdapter(cmd, comm)
+			da = New OleDb.OleDbDataAdapter(cmd, connection)
 			dt = New DataTable
 			da.Fill(dt)
-			comm.Close()
+			connection.Close()
 
 			'Fill combobox with customers listing
 			Dim row As DataRow
 			For Each row In dt.Rows
-				Dim tempVar As String = row("ContactName").ToString().ToLower()
-				Dim emaiItems As String() = tempVar.Split(" "c)
-				Dim eMail As String = emaiItems(0) & "@mail.example"
+				Dim nameParts As String() = row("ContactName").ToString().ToLower().Split(" "c)
+				Dim eMail As String = nameParts(0) & "@mail.example"
 				Dim item As Telerik.WebControls.RadComboBoxItem = New Telerik.WebControls.RadComboBoxItem(eMail)
 				RadComboBox1.Items.Add(item)
 			Next row

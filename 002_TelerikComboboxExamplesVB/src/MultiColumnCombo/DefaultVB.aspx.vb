@@ -7,7 +7,7 @@ Namespace MultiColumnCombo
 
 	Partial Class DefaultVB
 		Inherits Telerik.QuickStart.XhtmlPage
-		Private Sub LoadSupervisors(ByVal filter As String)
+		Private Sub LoadCustomers(ByVal filter As String)
 			Dim path As String = Me.Server.MapPath("~/Combobox/Data/NWind.mdb")
 			Dim dbconnection As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & path)
 			dbconnection.Open()
@@ -39,7 +39,7 @@ Namespace MultiColumnCombo
 			' Postbacks keep the items already bound, and callbacks get their filtered list from
 			' ItemsRequested instead.
 			If Not Page.IsPostBack And Not Me.RadComboBox1.IsCallBack Then
-				LoadSupervisors(String.Empty)
+				LoadCustomers(String.Empty)
 			End If
 		End Sub
 
@@ -78,7 +78,7 @@ Namespace MultiColumnCombo
 #End Region
 
 		Private Sub RadComboBox1_ItemsRequested(ByVal o As Object, ByVal e As Telerik.WebControls.RadComboBoxItemsRequestedEventArgs) Handles RadComboBox1.ItemsRequested
-			LoadSupervisors(e.Text)
+			LoadCustomers(e.Text)
 		End Sub
 
 		Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
