@@ -28,7 +28,7 @@ namespace Telerik.ComboboxExamplesCS.AutoCompleteDictionary
 			if(Cache["autoCompleteDictionaryWords"] == null)
 			{
 				dictionaryWords = new DataTable("words");
-				DataColumn column = dictionaryWords.Columns.Add("word");
+				dictionaryWords.Columns.Add("word");
 				string word = String.Empty;
 				StreamReader reader = File.OpenText(file);
 				word = reader.ReadLine();

@@ -21,7 +21,7 @@ namespace Telerik.ComboboxExamplesCS.ClientEvents
 			if(Cache["dictionaryWords"] == null)
 			{
 				dictionaryWords = new DataTable("words");
-				DataColumn column = dictionaryWords.Columns.Add("word");
+				dictionaryWords.Columns.Add("word");
 				string word = String.Empty;
 				StreamReader reader = File.OpenText(file);
 				word = reader.ReadLine();

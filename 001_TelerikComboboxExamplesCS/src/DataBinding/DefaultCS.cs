@@ -36,23 +36,22 @@ namespace Telerik.ComboboxExamplesCS.DataBinding
 
 		private void BindToDataTable(RadComboBox combo)
 		{		
-			string[] source = new string[] {"One", "Two", "Three"};
-			DataTable source2 = new DataTable();
+			DataTable source = new DataTable();
 			// The columns are named after the values, so "One" and "Two" here are column names.
-			source2.Columns.Add("One");
-			source2.Columns.Add("Two");
-			source2.Columns.Add("Three");
+			source.Columns.Add("One");
+			source.Columns.Add("Two");
+			source.Columns.Add("Three");
 
-			source2.Rows.Add(new object[] { "One", "One", "One" });
-			source2.Rows.Add(new object[] { "Two", "Two", "Two" });
-			source2.Rows.Add(new object[] { "Three", "Three", "Three" });
+			source.Rows.Add(new object[] { "One", "One", "One" });
+			source.Rows.Add(new object[] { "Two", "Two", "Two" });
+			source.Rows.Add(new object[] { "Three", "Three", "Three" });
 
 			// Text comes from column "One" and value from column "Two"; every row holds the same
 			// word in both.
 			combo.DataTextField = "One";
 			combo.DataValueField = "Two";
 			
-			combo.DataSource = source2;
+			combo.DataSource = source;
 			combo.DataBind();
 		}
 

@@ -17,13 +17,12 @@ Namespace AutoCompleteDictionary
 			' Only load the data if it is not present in the cache
 			If Cache("autoCompleteDictionaryWords") Is Nothing Then
 				Dim dataTable As New DataTable("words")
-				Dim wordColumn As DataColumn = dataTable.Columns.Add("word")
+				dataTable.Columns.Add("word")
 				Dim temp As [String] = [String].Empty
 				Dim objReader As StreamReader = File.OpenText(dictionaryFilePath)
 				temp = objReader.ReadLine()
 				Do Until temp Is Nothing
-					Dim line As [String] = temp
-					Dim word As [String] = line.Split(":"c)(0)
+					Dim word As [String] = temp.Split(":"c)(0)
 					dataTable.Rows.Add(New [String]() {word})
 					' Reads the next line from the file.
 					temp = objReader.ReadLine()

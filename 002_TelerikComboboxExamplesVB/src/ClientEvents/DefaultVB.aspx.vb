@@ -18,7 +18,7 @@ Namespace ClientEvents
             ' Only load the data if it is not present in the cache
             If Cache("dictionaryWords") Is Nothing Then
                 Dim dataTable As New DataTable("words")
-                Dim wordColumn As DataColumn = dataTable.Columns.Add("word")
+                dataTable.Columns.Add("word")
                 Dim temp As String = String.Empty
                 Dim objReader As StreamReader = File.OpenText(dictionaryFilePath)
                 temp = objReader.ReadLine()

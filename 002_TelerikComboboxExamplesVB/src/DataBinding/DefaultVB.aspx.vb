@@ -32,7 +32,6 @@ Namespace DataBinding
         ''' in every column, so for the second row the text is "Two" and the value is "Two".
         ''' </summary>
         Private Sub BindToDataTable(ByVal combo As RadComboBox)
-            Dim testArray() As String = {"One", "Two", "Three"}
             ' Create a new DataTable and populate it with columns & rows:
             Dim data As New DataTable()
 
@@ -62,19 +61,19 @@ Namespace DataBinding
             Dim data As New DataSet()
 
             ' Create a table and add it to the Tables collection
-            Dim pTable As New DataTable("Items")
-            data.Tables.Add(pTable)
+            Dim table As New DataTable("Items")
+            data.Tables.Add(table)
 
             'create columns for the table and add it to this table's Columns collection
-            pTable.Columns.Add("One")
-            pTable.Columns.Add("Two")
-            pTable.Columns.Add("Three")
+            table.Columns.Add("One")
+            table.Columns.Add("Two")
+            table.Columns.Add("Three")
 
             'create some rows and fill with data. All rows must have identical schema.
             'be sure to add them to the Rows collection
-            pTable.Rows.Add(New String() {"One", "One", "One"})
-            pTable.Rows.Add(New String() {"Two", "Two", "Two"})
-            pTable.Rows.Add(New String() {"Three", "Three", "Three"})
+            table.Rows.Add(New String() {"One", "One", "One"})
+            table.Rows.Add(New String() {"Two", "Two", "Two"})
+            table.Rows.Add(New String() {"Three", "Three", "Three"})
 
             'bind the combo to the dataset
             combo.DataTextField = "One"
